@@ -196,7 +196,7 @@ Partial Public Class Form1
         GongLvXianShi(0).X = 0
         ' When the tested sample exceeds 3000, the plotted value is divided by 1000 before scaling
         ' to the LbGongLv4 range.
-        If GongLvZhi(0) > 3000 Then
+        If GongLvZhi(功率起始) > 3000 Then
             GongLvXianShi(0).Y = 210 - (GongLvZhi(功率起始) / 1000 * 52 / (Val(LbGongLv4.Text) / 4))
         Else
             GongLvXianShi(0).Y = 210 - (GongLvZhi(功率起始) * 52 / (Val(LbGongLv4.Text) / 4))
@@ -204,7 +204,7 @@ Partial Public Class Form1
 
         For i = 功率起始 + 1 To XuHao
             GongLvXianShi(i - 功率起始).X = 300 / (XuHao - 功率起始) * (i - 功率起始)
-            If GongLvZhi(i - 功率起始) > 3000 Then
+            If GongLvZhi(i) > 3000 Then
                 GongLvXianShi(i - 功率起始).Y = 210 - (GongLvZhi(i) / 1000 * 52 / (Val(LbGongLv4.Text) / 4))
             Else
                 GongLvXianShi(i - 功率起始).Y = 210 - (GongLvZhi(i) * 52 / (Val(LbGongLv4.Text) / 4))

@@ -45,8 +45,8 @@ Partial Public Class Form1
             LbUSBLeiJiRongLiang.Text = "累计容量：" & Format((Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 1000, "0.000") & "Ah"
             ' Four big-endian bytes in 0.01 Wh steps, each byte scaled before the sum.
             LbUSBLeiJiDianLiang.Text = "累计电量：" & Format(((Du(13) * 256 * 256 * 256) / 100 + (Du(14) * 256 * 256) / 100 + (Du(15) * 256) / 100 + Du(16) / 100), "0.00") & "Wh"
-            LbUSBDJian.Text = "USB_D-：" & Format((Du(17) * 256 + Du(18)) / 100, "0.00") & "V"
-            LbUSBDJia.Text = "USB_D+：" & Format((Du(19) * 256 + Du(20)) / 100, "0.00") & "V"
+            LbUSBDJian.Text = "USB_D-：" & Format((Du(19) * 256 + Du(20)) / 100, "0.00") & "V"
+            LbUSBDJia.Text = "USB_D+：" & Format((Du(17) * 256 + Du(18)) / 100, "0.00") & "V"
             DJia(XuHao) = (Du(17) * 256 + Du(18)) / 100
             DJian(XuHao) = (Du(19) * 256 + Du(20)) / 100
             ' Hours come from two bytes, minutes and seconds from one byte each.
@@ -63,8 +63,8 @@ Partial Public Class Form1
             GongLvZhi(XuHao) = ((Du(4) * 256 * 256 + Du(5) * 256 + Du(6)) / 10 * (Du(7) * 256 * 256 + Du(8) * 256 + Du(9))) / 1000
             LbUSBLeiJiRongLiang.Text = "Capacity：" & Format((Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 1000, "0.000") & "Ah"
             LbUSBLeiJiDianLiang.Text = "Electricity：" & Format(((Du(13) * 256 * 256 * 256) / 100 + (Du(14) * 256 * 256) / 100 + (Du(15) * 256) / 100 + Du(16) / 100), "0.00") & "Wh"
-            LbUSBDJian.Text = "USB_D-：" & Format((Du(17) * 256 + Du(18)) / 100, "0.00") & "V"
-            LbUSBDJia.Text = "USB_D+：" & Format((Du(19) * 256 + Du(20)) / 100, "0.00") & "V"
+            LbUSBDJian.Text = "USB_D-：" & Format((Du(19) * 256 + Du(20)) / 100, "0.00") & "V"
+            LbUSBDJia.Text = "USB_D+：" & Format((Du(17) * 256 + Du(18)) / 100, "0.00") & "V"
             DJia(XuHao) = (Du(17) * 256 + Du(18)) / 100
             DJian(XuHao) = (Du(19) * 256 + Du(20)) / 100
             LbUSBJiShi.Text = "Time：" & Format(Du(23) * 256 + Du(24), "00") & "：" & Format(Du(25), "00") & "：" & Format(Du(26), "00")
@@ -110,7 +110,7 @@ Partial Public Class Form1
         ' scale 30.0 and 15 V give 210 - 15 × 52 / 7.5 = 106.
         DianYaXianShi(0).Y = 210 - DianYaZhi(电压起始) * 52 / (Val(LbDianYa4.Text) / 4)
         For i = 电压起始 + 1 To XuHao
-            DianYaXianShi(i - 电压起始).X = 300 / (XuHao - 电压起始) * i
+            DianYaXianShi(i - 电压起始).X = 300 / (XuHao - 电压起始) * (i - 电压起始)
             DianYaXianShi(i - 电压起始).Y = 210 - DianYaZhi(i) * 52 / (Val(LbDianYa4.Text) / 4)
         Next
         LbDianYa01.Text = ShiJian(电压起始)
@@ -124,7 +124,7 @@ Partial Public Class Form1
         DianLiuXianShi(0).X = 0
         DianLiuXianShi(0).Y = 210 - DianLiuZhi(电流起始) * 52 / (Val(LbDianLiu4.Text) / 4)
         For i = 电流起始 + 1 To XuHao
-            DianLiuXianShi(i - 电流起始).X = 300 / (XuHao - 电流起始) * i
+            DianLiuXianShi(i - 电流起始).X = 300 / (XuHao - 电流起始) * (i - 电流起始)
             DianLiuXianShi(i - 电流起始).Y = 210 - DianLiuZhi(i) * 52 / (Val(LbDianLiu4.Text) / 4)
         Next
         LbDianLiu01.Text = ShiJian(电流起始)
@@ -142,7 +142,7 @@ Partial Public Class Form1
             GongLvXianShi(0).Y = 210 - GongLvZhi(功率起始) * 52 / (Val(LbGongLv4.Text) / 4)
         End If
         For i = 功率起始 + 1 To XuHao
-            GongLvXianShi(i - 功率起始).X = 300 / (XuHao - 功率起始) * i
+            GongLvXianShi(i - 功率起始).X = 300 / (XuHao - 功率起始) * (i - 功率起始)
             If GongLvZhi(i) > 3000 Then
                 GongLvXianShi(i - 功率起始).Y = 210 - GongLvZhi(i) / 1000 * 52 / (Val(LbGongLv4.Text) / 4)
             Else

@@ -147,18 +147,18 @@ Partial Public Class Form1
             If ButChuanKou.Text = "联机" Then
                 ButChuanKou.Text = "断开"
             ElseIf ButChuanKou.Text = "Connect" Then
-                ButChuanKou.Text = "Break off"
+                ButChuanKou.Text = "Break Off"
             End If
 
             Button5.Enabled = True
             Button6.Enabled = True
             Button7.Enabled = True
             Button9.Enabled = True
-        ElseIf ButChuanKou.Text = "断开" Or ButChuanKou.Text = "Break off" Then
+        ElseIf ButChuanKou.Text = "断开" Or ButChuanKou.Text = "Break Off" Then
             Try
                 If ButChuanKou.Text = "断开" Then
                     ButChuanKou.Text = "联机"
-                ElseIf ButChuanKou.Text = "Break off" Then
+                ElseIf ButChuanKou.Text = "Break Off" Then
                     ButChuanKou.Text = "Connect"
                 End If
 
