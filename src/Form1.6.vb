@@ -70,6 +70,7 @@ Partial Public Class Form1
             LbUSBJiShi.Text = "Time：" & Format(Du(23) * 256 + Du(24), "00") & "：" & Format(Du(25), "00") & "：" & Format(Du(26), "00")
             LbUSBJiNeiWenDu.Text = "Internal temperature：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (Du(21) * 256 + Du(22) * 9 / 5) + 32 & "F"
             LbUsbLiangDu.Text = "BL Seting：" & Du(27) & "S"
+            UsbBeiGuang = Du(27)
         End If
         ShiJian(XuHao) = Format(Now, "HH:mm:ss")
         ' 指令允许 runs only on the first packet after 初始化 is cleared.

@@ -3,16 +3,18 @@ Imports System.Threading.Tasks
 
 ''' <summary>
 ''' The test's end of a linked pseudo-terminal pair made by socat: the program's end is
-''' /dev/ttyUSB7, so it shows in the port list. The test acts as the meter on this end.
+''' /dev/ttyUSB<n>, so it shows in the port list. The test acts as the meter on this end.
 ''' </summary>
 Class MeterLink
     Implements IDisposable
-    Public Const Port As String = "/dev/ttyUSB7"
-    Private ReadOnly MeterEnd As String = Path.Combine(Path.GetTempPath(), "meter7")
+    Public ReadOnly Port As String
+    Private ReadOnly MeterEnd As String
     Private ReadOnly Socat As Process
     Private ReadOnly Link As FileStream
 
-    Sub New()
+    Sub New(Optional ByVal n As Integer = 7)
+        Port = "/dev/ttyUSB" & n
+        MeterEnd = Path.Combine(Path.GetTempPath(), "meter" & n)
         RemoveLinks()
         Socat = Process.Start("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & MeterEnd)
         Dim deadline = Date.Now.AddSeconds(5)

@@ -1,18 +1,16 @@
 Public Class StartTests
+    Inherits WindowTest
+
     <Fact>
-    Sub OpensInChineseWithCommandsDisabledUntilDataArrives()
-        Dim main = Open()
-        Try
-            Assert.Equal("电能表测试程序（版本号：2.0.1）", main.Text)
-            Assert.Equal("串口设置", main.GbChuanKou.Text)
-            Assert.Equal("联机", main.ButChuanKou.Text)
-            Assert.True(main.ButChuanKou.Enabled)
-            Assert.True(main.RbChina.Checked)
-            Assert.False(main.ButShang.Enabled)
-            Assert.False(main.ButDianLiangQingLing.Enabled)
-            Assert.False(main.ButOut.Enabled)
-        Finally
-            Shut(main)
-        End Try
+    Sub OpensInChineseWithThePortsListedAndCommandsDisabled()
+        Assert.Equal("电能表测试程序（版本号：2.0.1）", Main.Text)
+        Assert.Equal("串口设置", Main.GbChuanKou.Text)
+        Assert.Equal("联机", Main.ButChuanKou.Text)
+        Assert.True(Main.ButChuanKou.Enabled)
+        Assert.True(Main.RbChina.Checked)
+        Assert.Contains(Link.Port, Main.CbChuanKou.Items.Cast(Of String)())
+        Assert.False(Main.ButShang.Enabled)
+        Assert.False(Main.ButDianLiangQingLing.Enabled)
+        Assert.False(Main.ButOut.Enabled)
     End Sub
 End Class

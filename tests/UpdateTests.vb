@@ -1,19 +1,17 @@
 Imports System.IO
 
 Public Class UpdateTests
+    Inherits WindowTest
+
     <Fact>
     Sub UpdateDisconnectsThenUnpacksAndStartsTheUpdater()
         File.Delete("Tp.exe")
-        Dim main = Open()
-        Using link As New MeterLink()
-            link.Connect(main)
-            link.Feed(main, MeterLink.Frame(1, 4, 3, 2300))
-            main.But升级.PerformClick()
-            Assert.Equal("联机", main.ButChuanKou.Text)
-            Assert.False(main.Sp.IsOpen)
-            Assert.False(main.ButShang.Enabled)
-        End Using
-        Shut(main)
+        Link.Connect(Main)
+        Link.Feed(Main, MeterLink.Frame(1, 4, 3, 2300))
+        Main.But升级.PerformClick()
+        Assert.Equal("联机", Main.ButChuanKou.Text)
+        Assert.False(Main.Sp.IsOpen)
+        Assert.False(Main.ButShang.Enabled)
         Assert.Equal("IAP_Demo", Reflection.AssemblyName.GetAssemblyName("Tp.exe").Name)
         Dim updater As Process = Nothing
         Dim deadline = Date.Now.AddSeconds(5)

@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ''' <summary>The main window, made as the program makes it: My.Forms' Form1, shown.</summary>
 Module Window
     Function Open() As Form1
@@ -16,13 +18,44 @@ Module Window
         Loop
     End Sub
 
-    ''' <summary>Turns the mouse wheel over a control by one notch, up or down.</summary>
-    Sub Wheel(ByVal target As Control, ByVal delta As Integer)
-        GetType(Control).GetMethod("OnMouseWheel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta)})
+    ''' <summary>Clicks a control that has no PerformClick, such as a label.</summary>
+    Sub Click(ByVal target As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Disposes the window without closing it: closing it ends the process.</summary>
-    Sub Shut(ByVal main As Form1)
-        main.Dispose()
+    ''' <summary>Turns the mouse wheel over a control by one notch, up or down.</summary>
+    Sub Wheel(ByVal target As Control, ByVal delta As Integer)
+        GetType(Control).GetMethod("OnMouseWheel", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta)})
     End Sub
+
+    ''' <summary>Runs an action that shows a modal message box, closes the box and returns its text.</summary>
+    Function Answer(ByVal action As Action) As String
+        Dim shown As String = Nothing
+        Dim watch As New Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   For Each box In Application.OpenForms.Cast(Of Form)().ToList()
+                                       Dim text = box.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                       If text IsNot Nothing Then shown = text.GetValue(box) : watch.Stop() : box.Close()
+                                   Next
+                               End Sub
+        watch.Start()
+        action()
+        watch.Dispose()
+        Return shown
+    End Function
 End Module
+
+''' <summary>
+''' Each test gets a meter link, then the main window, so the window's port list holds the link.
+''' Both are gone after the test; the window is disposed, not closed: closing it ends the process.
+''' </summary>
+Public MustInherit Class WindowTest
+    Implements IDisposable
+    Friend ReadOnly Link As New MeterLink()
+    Friend ReadOnly Main As Form1 = Open()
+
+    Sub Dispose() Implements IDisposable.Dispose
+        Main.Dispose()
+        Link.Dispose()
+    End Sub
+End Class
