@@ -72,10 +72,10 @@ Partial Public Class Form1
         电流起始 = Int((1 - 电流缩放) * XuHao)
     End Sub
 
-    Private Sub PicGongLv_MouseEnter(sender As Object, e As System.EventArgs) Handles PicGongLv.MouseEnter
+    Private Sub PicGongLv_MouseEnter(sender As Object, e As System.EventArgs) Handles PicGongLv.MouseEnter, PicDianYa.MouseEnter, PicDianLiu.MouseEnter
         ' WinForms sends MouseWheel to the focused control, so the box takes focus on hover to
         ' receive wheel zoom.
-        PicGongLv.Focus()
+        sender.Focus()
 
 
     End Sub

@@ -165,5 +165,19 @@ Partial Public Class Form1
         Gb放大.Visible = False
         放大标志 = False
     End Sub
+    ''' <summary>
+    ''' While the zoom panel is open, each new voltage sample also draws the voltage curve in
+    ''' PictureBox1, its 299 × 210 points stretched to the picture's size.
+    ''' </summary>
+    Private Sub 电压曲线放大()
+        ReDim 电压放大(UBound(DianYaXianShi))
+        For i = 0 To UBound(DianYaXianShi)
+            电压放大(i).X = DianYaXianShi(i).X * PictureBox1.Width / 299
+            电压放大(i).Y = DianYaXianShi(i).Y * PictureBox1.Height / 210
+        Next
+        Dim Bm As New Bitmap(PictureBox1.Width, PictureBox1.Height)
+        Graphics.FromImage(Bm).DrawCurve(HuaDianYa, 电压放大, 0)
+        PictureBox1.Image = Bm
+    End Sub
 #End Region
 End Class

@@ -223,6 +223,7 @@ Partial Public Class Form1
             GDianYa = Graphics.FromImage(BmDianYa)
             GDianYa.DrawCurve(HuaDianYa, DianYaXianShi, 0) '画点
             PicDianYa.Image = BmDianYa
+            If 放大标志 Then 电压曲线放大()
             GDianLiu = Graphics.FromImage(BmDianLiu)
             GDianLiu.DrawCurve(HuaDianLiu, DianLiuXianShi, 0) '画点
             PicDianLiu.Image = BmDianLiu

@@ -75,8 +75,8 @@ Public Class CommandTests
 
     <Fact>
     Sub SettingLabelsOpenNothingWhileDisconnected()
-        Click(Main.LbLiangDu)
-        Click(Main.LbDianJiaSheZhi)
+        Raise(Main.LbLiangDu, "OnClick", EventArgs.Empty)
+        Raise(Main.LbDianJiaSheZhi, "OnClick", EventArgs.Empty)
         Assert.False(Main.GbBeiGuang.Visible)
         Assert.False(Main.GbDianJia.Visible)
     End Sub

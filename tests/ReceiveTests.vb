@@ -108,6 +108,7 @@ Public Class ReceiveTests
         Assert.Equal("计      时：01：02：03", Main.LbUSBJiShi.Text)
         Wheel(Main.PicDianYa, 120)
         Link.Feed(Main, Usb())
-        Assert.Equal(300, Main.DianYaXianShi(Main.DianYaXianShi.Length - 1).X)
+        Assert.Equal(11, Main.DianYaXianShi.Length)
+        Assert.Equal(300, Main.DianYaXianShi(10).X)
     End Sub
 End Class

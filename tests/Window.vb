@@ -18,15 +18,28 @@ Module Window
         Loop
     End Sub
 
-    ''' <summary>Clicks a control that has no PerformClick, such as a label.</summary>
-    Sub Click(ByVal target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {EventArgs.Empty})
+    ''' <summary>Raises one of a control's events, such as a click on a label, through its On... method.</summary>
+    Sub Raise(ByVal target As Control, ByVal onEvent As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {args})
     End Sub
 
-    ''' <summary>Turns the mouse wheel over a control by one notch, up or down.</summary>
+    ''' <summary>
+    ''' Moves the mouse onto a control and turns the wheel one notch up or down. As on this machine,
+    ''' the wheel goes to the focused control.
+    ''' </summary>
     Sub Wheel(ByVal target As Control, ByVal delta As Integer)
-        GetType(Control).GetMethod("OnMouseWheel", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta)})
+        Raise(target, "OnMouseEnter", EventArgs.Empty)
+        Raise(Focused(target.FindForm()), "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, delta))
     End Sub
+
+    Private Function Focused(ByVal parent As Control) As Control
+        If parent.Focused Then Return parent
+        For Each child As Control In parent.Controls
+            Dim found = Focused(child)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
 
     ''' <summary>Runs an action that shows a modal message box, closes the box and returns its text.</summary>
     Function Answer(ByVal action As Action) As String
