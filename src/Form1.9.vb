@@ -84,6 +84,8 @@ Partial Public Class Form1
                 Sp.Open()              '再打开串口
             Catch ex As Exception
                 MsgBox(ex.Message)
+                ButChuanKou.Enabled = True
+                Exit Sub
             End Try
 
             ' Each curve restarts with a single point. Y 210 equals the bitmap height, so the

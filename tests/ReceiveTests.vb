@@ -26,11 +26,17 @@ Public Class ReceiveTests
     End Sub
 
     <Fact>
-    Sub ConnectWithoutAPortNameDoesNothing()
+    Sub ConnectWithoutAPortNameOrToAMissingPortStaysDisconnected()
         Main.CbChuanKou.Text = " "
         Main.ButChuanKou.PerformClick()
         Assert.Equal("联机", Main.ButChuanKou.Text)
         Assert.False(Main.Sp.IsOpen)
+        Main.CbChuanKou.Text = "/dev/ttyUSB99"
+        Assert.NotNull(Answer(Sub() Main.ButChuanKou.PerformClick()))
+        Assert.Equal("联机", Main.ButChuanKou.Text)
+        Assert.True(Main.ButChuanKou.Enabled)
+        Assert.False(Main.Button5.Enabled)
+        Assert.False(Main.Timer2.Enabled)
     End Sub
 
     <Fact>
