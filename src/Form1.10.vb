@@ -129,6 +129,8 @@ Partial Public Class Form1
         LbGongLv05.Visible = True
         LbGongLv06.Visible = True
 
+        ' The power ticks of every step are in watts.
+        GbGongLv.Text = Replace(GbGongLv.Text, "KW", "W")
         ' In every step, curve unit × top label = 168. The power top is always 300 × the current
         ' top. Example, step 2: 3.36 × 50 = 168 and 0.0112 × 15000 = 168.
         If 电流缩放比例 = 1 Then
@@ -228,6 +230,7 @@ Partial Public Class Form1
         If 电流缩放比例 > 1 Then
             电流缩放比例 -= 1
         End If
+        GbGongLv.Text = Replace(GbGongLv.Text, "KW", "W")
 
         If 电流缩放比例 = 1 Then
             LbDianLiu0.Text = "0.0"

@@ -20,10 +20,10 @@ Partial Public Class Form1
         ' If the panel is already open it is left alone, so a value being edited is not
         ' overwritten.
         If Gb功率坐标.Visible = True Then Exit Sub
-        ' Val takes the leading number of the label. In kilowatt mode the box is therefore seeded
-        ' with the kW figure, e.g. label "6.0" gives 6. A value outside the box's Minimum/Maximum
-        ' makes this assignment throw.
-        Nd功率坐标.Value = Val(LbGongLv4.Text)
+        ' Val takes the leading number of the label. The box is in watts, as its confirm button
+        ' reads it, so in kilowatt mode the label is scaled back, e.g. label "6.0" gives 6000. A
+        ' value outside the box's Minimum/Maximum makes this assignment throw.
+        Nd功率坐标.Value = Val(LbGongLv4.Text) * IIf(InStr(GbGongLv.Text, "KW") > 0, 1000, 1)
         Gb功率坐标.Visible = True
     End Sub
     Private Sub Txt功率_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt功率.LostFocus

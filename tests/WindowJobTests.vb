@@ -48,8 +48,14 @@ Public Class WindowJobTests
         Main.But电流确认.PerformClick()
         Assert.Equal("6.0", Main.LbGongLv4.Text)
         Assert.Equal("1.5", Main.LbGongLv1.Text)
+        Raise(Main.LbGongLv4, "OnClick", EventArgs.Empty)
+        Assert.Equal(6000D, Main.Nd功率坐标.Value)
+        Main.But电流确认.PerformClick()
+        Assert.Equal("6.0", Main.LbGongLv4.Text)
         Main.RbEnglish.Checked = True
         Assert.Equal("Power(Unit：KW)", Main.GbGongLv.Text)
+        Main.Button7.PerformClick()
+        Assert.Equal("Power(Unit：W)", Main.GbGongLv.Text)
     End Sub
 
     <Fact>
