@@ -64,16 +64,16 @@ Module Module1
         Dim Tmp As Integer
         Dim ResourceName As String = "IAP_Demo.exe"
         Dim b(0) As Byte
+        Dim fs As System.IO.FileStream = Nothing
         Try
             Dim asm As System.Reflection.Assembly
-            Dim fs As System.IO.FileStream
             asm = System.Reflection.Assembly.GetExecutingAssembly
             Dim s As System.IO.Stream
             ' The resource name is the assembly name, a ".", then the file name. If no such
             ' resource exists the stream is Nothing, and the first read falls into the general
             ' handler.
             s = asm.GetManifestResourceStream(asm.GetName.Name + "." + ResourceName)
-            fs = System.IO.File.OpenWrite("Tp.exe")
+            fs = System.IO.File.Create("Tp.exe")
             Do
                 ' ReadByte returns -1 at end of stream; any other value is one byte from 0 to 255.
                 Tmp = s.ReadByte
@@ -90,6 +90,8 @@ Module Module1
         Catch ex1 As Exception
             MsgBox("打开文件失败! " & ex1.Message, vbCritical)
             Return
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
         Try
             ' A failure to start is only reported.
