@@ -323,7 +323,7 @@ Partial Public Class Form1
         ' Size the buffer to whatever is queued; the branch below tells packet kinds apart by this
         ' length alone, so a split or merged read is never parsed.
         ReDim Du(Sp.BytesToRead - 1)
-        Sp.Read(Du, 0, Sp.BytesToRead)
+        Sp.Read(Du, 0, Du.Length)
         ' Only a 36-byte read (UBound 35) is parsed, and byte 3 picks the meter kind; 8-, 10- and
         ' 1-byte reads are accepted and ignored.
         If UBound(Du) = 7 Then
