@@ -70,9 +70,9 @@ Partial Public Class Form1
                             DianLiuZhi(XuHao) = (Du(7) * 256 * 256 + Du(8) * 256 + Du(9)) / 1000
                             LbGongLv.Text = "功      率：" & Format((Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 10, "0.0") & "W"
                             GongLvZhi(XuHao) = (Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 10
-                            ' Energy is four big-endian bytes in hundredths of a Wh. A raw value
-                            ' of 12345 is shown as 123.45 Wh.
-                            LbLeiJiDianLiang.Text = "累计电量：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "Wh"
+                            ' Energy is four big-endian bytes in hundredths of a kWh. A raw value
+                            ' of 12345 is shown as 123.45 KWh.
+                            LbLeiJiDianLiang.Text = "累计电量：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "KWh"
                             ' Frequency is two bytes in tenths. A raw value of 500 is shown as
                             ' 50.0 Hz.
                             LbJiaoLiuPinLv.Text = "交流频率：" & Format((Du(20) * 256 + Du(21)) / 10, "0.0") & "Hz"
@@ -80,8 +80,8 @@ Partial Public Class Form1
                             LbGongLvYinSu.Text = "功率因素：" & Format((Du(22) * 256 + Du(23)) / 1000, "0.0")
                             LbDianJiaSheZhi.Text = "电价设置：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100, "0.00") & "元/KWh"
                             ' The charge multiplies the decoded price (bytes 17 to 19, in
-                            ' hundredths) by the decoded energy in Wh. A price of 0.50 and 200.00
-                            ' Wh give 100.00.
+                            ' hundredths) by the decoded energy in kWh. A price of 0.50 and
+                            ' 200.00 KWh give 100.00.
                             LbLeiJiDianFei.Text = "累计电费：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100 * ((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100 + Du(16) / 100), "0.00") & "元"
                             LbErYangHuaTan.Text = "二氧化碳：" & Format((((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100) * 0.997, "0.0") & "Kg"
                             ' The byte-30 value and the price are stored for each meter type
@@ -95,7 +95,7 @@ Partial Public Class Form1
                             DianLiuZhi(XuHao) = (Du(7) * 256 * 256 + Du(8) * 256 + Du(9)) / 1000
                             LbGongLv.Text = "Power：" & Format((Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 10, "0.0") & "W"
                             GongLvZhi(XuHao) = (Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 10
-                            LbLeiJiDianLiang.Text = "Electricity：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "Wh"
+                            LbLeiJiDianLiang.Text = "Electricity：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "KWh"
                             LbJiaoLiuPinLv.Text = "AC freq：" & Format((Du(20) * 256 + Du(21)) / 10, "0.0") & "Hz"
                             LbJiNeiWenDu.Text = "Internal temperature：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & ((Du(24) * 256) + (Du(25) * 9 / 5) + 32) & "F"
                             LbGongLvYinSu.Text = "Power Factor：" & Format((Du(22) * 256 + Du(23)) / 1000, "0.0")
@@ -121,7 +121,7 @@ Partial Public Class Form1
                             LbZhiLiuGongLv.Text = "功      率：" & Format((Du(4) * 256 * 256 + Du(5) * 256 + Du(6)) / 10 * (Du(7) * 256 * 256 + Du(8) * 256 + Du(9)) / 1000, "0.0") & "W"
                             GongLvZhi(XuHao) = (Du(4) * 256 * 256 + Du(5) * 256 + Du(6)) / 10 * (Du(7) * 256 * 256 + Du(8) * 256 + Du(9)) / 1000
                             LbZhiLiuLeiJiRongLiang.Text = "累计容量：" & Format((Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 1000, "0.000") & "Ah"
-                            LbZhiLiuLeiJiDianLiang.Text = "累计电量：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "Wh"
+                            LbZhiLiuLeiJiDianLiang.Text = "累计电量：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "KWh"
                             LbZhiLiuErYangHuaTan.Text = "二氧化碳：" & Format((((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100) * 0.997, "0.0") & "Kg"
                             LbZhiLiuDianJiaSheZhi.Text = "电价设置：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100, "0.00") & "元/KWh"
                             LbZhiLiuLeiJiDianFei.Text = "累计电费：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100 * ((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100 + Du(16) / 100), "0.00") & "元"
@@ -139,7 +139,7 @@ Partial Public Class Form1
                             LbZhiLiuGongLv.Text = "Power：" & Format((Du(4) * 256 * 256 + Du(5) * 256 + Du(6)) / 10 * (Du(7) * 256 * 256 + Du(8) * 256 + Du(9)) / 1000, "0.0") & "W"
                             GongLvZhi(XuHao) = (Du(4) * 256 * 256 + Du(5) * 256 + Du(6)) / 10 * (Du(7) * 256 * 256 + Du(8) * 256 + Du(9)) / 1000
                             LbZhiLiuLeiJiRongLiang.Text = "Capacity：" & Format((Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 1000, "0.000") & "Ah"
-                            LbZhiLiuLeiJiDianLiang.Text = "Electricity：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "Wh"
+                            LbZhiLiuLeiJiDianLiang.Text = "Electricity：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "KWh"
                             LbZhiLiuErYangHuaTan.Text = "Carbon dioxide：" & Format((((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100) * 0.997, "0.0") & "Kg"
                             LbZhiLiuDianJiaSheZhi.Text = "Elec.price Setting：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100, "0.00") & "￥/KWh"
                             LbZhiLiuLeiJiDianFei.Text = "Electricty charge：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100 * ((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100 + Du(16) / 100), "0.00") & "元"
@@ -263,6 +263,9 @@ Partial Public Class Form1
                             BmDianLiu = New Bitmap(299, 210)
                             BmGongLv = New Bitmap(299, 210)
                         End If
+                            GDianYa = Graphics.FromImage(BmDianYa)
+                            GDianLiu = Graphics.FromImage(BmDianLiu)
+                            GGongLv = Graphics.FromImage(BmGongLv)
 
                         ' A tension of 0 makes DrawCurve join the points with straight segments.
                         GDianYa.DrawCurve(HuaDianYa, DianYaXianShi, 0)
@@ -324,6 +327,9 @@ Partial Public Class Form1
                             BmDianLiu = New Bitmap(299, 210)
                             BmGongLv = New Bitmap(299, 210)
 
+                            GDianYa = Graphics.FromImage(BmDianYa)
+                            GDianLiu = Graphics.FromImage(BmDianLiu)
+                            GGongLv = Graphics.FromImage(BmGongLv)
                         End If
 
                         GDianYa.DrawCurve(HuaDianYa, DianYaXianShi, 0)
