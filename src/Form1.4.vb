@@ -68,7 +68,7 @@ Partial Public Class Form1
             ' Frequency arrives in tenths but is rounded to a whole number before display. For
             ' example 499 becomes 49.9, then 50, shown as "50.0".
             LbJiaoLiuPinLv.Text = "交流频率：" & Format(System.Math.Round(((Du(20) * 256 + Du(21)) / 10), 0), "0.0") & "Hz"
-            LbJiNeiWenDu.Text = "机内温度：" & Format((Du(24) * 256 + Du(25)), "0.0") & "℃ " & Du(24) * 256 + Du(25) * 9 / 5 + 32 & "F"
+            LbJiNeiWenDu.Text = "机内温度：" & Format((Du(24) * 256 + Du(25)), "0.0") & "℃ " & (Du(24) * 256 + Du(25)) * 9 / 5 + 32 & "F"
             ' Power factor is in thousandths. For example 950 gives 0.95.
             LbGongLvYinSu.Text = "功率因素：" & Format(((Du(22) * 256 + Du(23)) / 1000), "0.00") & "PF"
 
@@ -102,7 +102,7 @@ Partial Public Class Form1
             JiaoLiuDianLiang(XuHao) = Format(((Du(13) * 256 * 256 * 256 / 100 + Du(14) * 256 * 256 / 100 + Du(15) * 256 / 100 + Du(16) / 100)), "0.00")
 
             LbJiaoLiuPinLv.Text = "AC freq：" & Format(System.Math.Round(((Du(20) * 256 + Du(21)) / 10), 0), "0.0") & "Hz"
-            LbJiNeiWenDu.Text = "Internal temperature：" & Format((Du(24) * 256 + Du(25)), "0.0") & "℃ " & Du(24) * 256 + Du(25) * 9 / 5 + 32 & "F"
+            LbJiNeiWenDu.Text = "Internal temperature：" & Format((Du(24) * 256 + Du(25)), "0.0") & "℃ " & (Du(24) * 256 + Du(25)) * 9 / 5 + 32 & "F"
             LbGongLvYinSu.Text = "Power Factor：" & Format(((Du(22) * 256 + Du(23)) / 1000), "0.00") & "PF"
 
             LbDianJiaSheZhi.Text = "Elec.price Setting：" & Format(((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100), "0.00") & "$"

@@ -74,7 +74,7 @@ Partial Public Class Form1
             ' The cost is price times energy; for example 0.50 times 10.00 gives 5.00.
             LbZhiLiuLeiJiDianFei.Text = "累计电费：" & Format((((Du(17) * 256 * 256) + (Du(18) * 256) + Du(19)) / 100) * ((Du(13) * 256 * 256 * 256) / 100 + (Du(14) * 256 * 256) / 100 + (Du(15) * 256) / 100 + Du(16) / 100), "0.00") & "元"
 
-            LbZhiLiuJiNeiWenDu.Text = "机内温度：" & Format((Du(24) * 256) + Du(25), "0.0") & "℃ " & (((Du(24) * 256) + Du(25) * 9 / 5) + 32) & "F"
+            LbZhiLiuJiNeiWenDu.Text = "机内温度：" & Format((Du(24) * 256) + Du(25), "0.0") & "℃ " & ((((Du(24) * 256) + Du(25)) * 9 / 5) + 32) & "F"
             LbZhiLiuLiangDu.Text = "背光设置：" & Du(30) & "S"
             ZhiLiuBeiGuang = Du(30) '接收背光设置 
             ZhiLiuDianJia = ((Du(17) * 256 * 256) + (Du(18) * 256) + Du(19)) / 100
@@ -102,7 +102,7 @@ Partial Public Class Form1
 
             LbZhiLiuLeiJiDianFei.Text = "Electricty charge：" & Format((((Du(17) * 256 * 256) + (Du(18) * 256) + Du(19)) / 100) * ((Du(13) * 256 * 256 * 256) / 100 + (Du(14) * 256 * 256) / 100 + (Du(15) * 256) / 100 + Du(16) / 100), "0.00") & "元"
 
-            LbZhiLiuJiNeiWenDu.Text = "Internal temperature：" & Format((Du(24) * 256) + Du(25), "0.0") & "℃ " & (((Du(24) * 256) + Du(25) * 9 / 5) + 32) & "F"
+            LbZhiLiuJiNeiWenDu.Text = "Internal temperature：" & Format((Du(24) * 256) + Du(25), "0.0") & "℃ " & ((((Du(24) * 256) + Du(25)) * 9 / 5) + 32) & "F"
             LbZhiLiuLiangDu.Text = "BL Seting：" & Du(30) & "S"
             ZhiLiuBeiGuang = Du(30) '接收背光设置 
             ZhiLiuDianJia = ((Du(17) * 256 * 256) + (Du(18) * 256) + Du(19)) / 100

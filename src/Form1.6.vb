@@ -51,7 +51,7 @@ Partial Public Class Form1
             DJian(XuHao) = (Du(19) * 256 + Du(20)) / 100
             ' Hours come from two bytes, minutes and seconds from one byte each.
             LbUSBJiShi.Text = "计      时：" & Format(Du(23) * 256 + Du(24), "00") & "：" & Format(Du(25), "00") & "：" & Format(Du(26), "00")
-            LbUSBJiNeiWenDu.Text = "机内温度：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (Du(21) * 256 + Du(22) * 9 / 5) + 32 & "F"
+            LbUSBJiNeiWenDu.Text = "机内温度：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (Du(21) * 256 + Du(22)) * 9 / 5 + 32 & "F"
             LbUsbLiangDu.Text = "背光设置：" & Du(27) & "S"
             UsbBeiGuang = Du(27)
         ElseIf RbEnglish.Checked Then
@@ -68,7 +68,7 @@ Partial Public Class Form1
             DJia(XuHao) = (Du(17) * 256 + Du(18)) / 100
             DJian(XuHao) = (Du(19) * 256 + Du(20)) / 100
             LbUSBJiShi.Text = "Time：" & Format(Du(23) * 256 + Du(24), "00") & "：" & Format(Du(25), "00") & "：" & Format(Du(26), "00")
-            LbUSBJiNeiWenDu.Text = "Internal temperature：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (Du(21) * 256 + Du(22) * 9 / 5) + 32 & "F"
+            LbUSBJiNeiWenDu.Text = "Internal temperature：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (Du(21) * 256 + Du(22)) * 9 / 5 + 32 & "F"
             LbUsbLiangDu.Text = "BL Seting：" & Du(27) & "S"
             UsbBeiGuang = Du(27)
         End If

@@ -76,7 +76,7 @@ Partial Public Class Form1
                             ' Frequency is two bytes in tenths. A raw value of 500 is shown as
                             ' 50.0 Hz.
                             LbJiaoLiuPinLv.Text = "交流频率：" & Format((Du(20) * 256 + Du(21)) / 10, "0.0") & "Hz"
-                            LbJiNeiWenDu.Text = "机内温度：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & ((Du(24) * 256) + (Du(25) * 9 / 5) + 32) & "F"
+                            LbJiNeiWenDu.Text = "机内温度：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & (((Du(24) * 256) + Du(25)) * 9 / 5 + 32) & "F"
                             LbGongLvYinSu.Text = "功率因素：" & Format((Du(22) * 256 + Du(23)) / 1000, "0.0")
                             LbDianJiaSheZhi.Text = "电价设置：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100, "0.00") & "元/KWh"
                             ' The charge multiplies the decoded price (bytes 17 to 19, in
@@ -97,7 +97,7 @@ Partial Public Class Form1
                             GongLvZhi(XuHao) = (Du(10) * 256 * 256 + Du(11) * 256 + Du(12)) / 10
                             LbLeiJiDianLiang.Text = "Electricity：" & Format(((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100) + Du(16) / 100, "0.00") & "KWh"
                             LbJiaoLiuPinLv.Text = "AC freq：" & Format((Du(20) * 256 + Du(21)) / 10, "0.0") & "Hz"
-                            LbJiNeiWenDu.Text = "Internal temperature：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & ((Du(24) * 256) + (Du(25) * 9 / 5) + 32) & "F"
+                            LbJiNeiWenDu.Text = "Internal temperature：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & (((Du(24) * 256) + Du(25)) * 9 / 5 + 32) & "F"
                             LbGongLvYinSu.Text = "Power Factor：" & Format((Du(22) * 256 + Du(23)) / 1000, "0.0")
                             LbDianJiaSheZhi.Text = "Elec.price Setting：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100, "0.00") & "￥/KWh"
                             LbLeiJiDianFei.Text = "Electricity charge：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100 * ((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100 + Du(16) / 100), "0.00") & "元"
@@ -128,7 +128,7 @@ Partial Public Class Form1
                             ' The timer uses two bytes for the first field and one byte each for
                             ' the next two, each padded to at least two digits.
                             LbZhiLiuJiShi.Text = "计      时：" & Format(Du(26) * 256 + Du(27), "00") & "：" & Format(Du(28), "00") & "：" & Format(Du(29), "00")
-                            LbZhiLiuJiNeiWenDu.Text = "机内温度：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & ((Du(24) * 256) + (Du(25) * 9 / 5) + 32) & "F"
+                            LbZhiLiuJiNeiWenDu.Text = "机内温度：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & (((Du(24) * 256) + Du(25)) * 9 / 5 + 32) & "F"
                             ZhiLiuBeiGuang = Du(30)
                             ZhiLiuDianJia = (Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100
                         ElseIf RbEnglish.Checked = True Then
@@ -144,7 +144,7 @@ Partial Public Class Form1
                             LbZhiLiuDianJiaSheZhi.Text = "Elec.price Setting：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100, "0.00") & "￥/KWh"
                             LbZhiLiuLeiJiDianFei.Text = "Electricty charge：" & Format((Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100 * ((Du(13) * 256 * 256 * 256 / 100) + (Du(14) * 256 * 256 / 100) + Du(15) * 256 / 100 + Du(16) / 100), "0.00") & "元"
                             LbZhiLiuJiShi.Text = "Time：" & Format(Du(26) * 256 + Du(27), "00") & "：" & Format(Du(28), "00") & "：" & Format(Du(29), "00")
-                            LbZhiLiuJiNeiWenDu.Text = "Internal temperature：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & ((Du(24) * 256) + (Du(25) * 9 / 5) + 32) & "F"
+                            LbZhiLiuJiNeiWenDu.Text = "Internal temperature：" & Format(Du(24) * 256 + Du(25), "0.0") & "℃ " & (((Du(24) * 256) + Du(25)) * 9 / 5 + 32) & "F"
                             ZhiLiuBeiGuang = Du(30)
                             ZhiLiuDianJia = (Du(17) * 256 * 256 + Du(18) * 256 + Du(19)) / 100
                         End If
@@ -172,7 +172,7 @@ Partial Public Class Form1
                             LbUSBDJia.Text = "USB_D+：" & Format((Du(17) * 256 + Du(18)) / 100, "0.00") & "V"
                             LbUSBDJian.Text = "USB_D-：" & Format((Du(19) * 256 + Du(20)) / 100, "0.00") & "V"
                             LbUSBJiShi.Text = "计      时：" & Format(Du(23) * 256 + Du(24), "00") & "：" & Format(Du(25), "00") & "：" & Format(Du(26), "00")
-                            LbUSBJiNeiWenDu.Text = "机内温度：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & ((Du(21) * 256) + (Du(22) * 9 / 5) + 32) & "F"
+                            LbUSBJiNeiWenDu.Text = "机内温度：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (((Du(21) * 256) + Du(22)) * 9 / 5 + 32) & "F"
                             UsbBeiGuang = Du(27)
                         ElseIf RbEnglish.Checked = True Then
                             LbUSBDianYa.Text = "Voltage：" & Format((Du(4) * 256 * 256 + Du(5) * 256 + Du(6)) / 100, "0.000") & "V"
@@ -186,7 +186,8 @@ Partial Public Class Form1
                             LbUSBDJia.Text = "USB_D+：" & Format((Du(17) * 256 + Du(18)) / 100, "0.00") & "V"
                             LbUSBDJian.Text = "USB_D-：" & Format((Du(19) * 256 + Du(20)) / 100, "0.00") & "V"
                             LbUSBJiShi.Text = "Time：" & Format(Du(23) * 256 + Du(24), "00") & "：" & Format(Du(25), "00") & "：" & Format(Du(26), "00")
-                            LbUSBJiNeiWenDu.Text = "Internal temperature：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & ((Du(21) * 256) + (Du(22) * 9 / 5) + 32) & "F"
+                            LbUSBJiNeiWenDu.Text = "Internal temperature：" & Format(Du(21) * 256 + Du(22), "0.0") & "℃ " & (((Du(21) * 256) + Du(22)) * 9 / 5 + 32) & "F"
+                            UsbBeiGuang = Du(27)
                         End If
                 End Select
 
@@ -262,10 +263,10 @@ Partial Public Class Form1
                             BmDianYa = New Bitmap(299, 210)
                             BmDianLiu = New Bitmap(299, 210)
                             BmGongLv = New Bitmap(299, 210)
-                        End If
                             GDianYa = Graphics.FromImage(BmDianYa)
                             GDianLiu = Graphics.FromImage(BmDianLiu)
                             GGongLv = Graphics.FromImage(BmGongLv)
+                        End If
 
                         ' A tension of 0 makes DrawCurve join the points with straight segments.
                         GDianYa.DrawCurve(HuaDianYa, DianYaXianShi, 0)
@@ -326,10 +327,10 @@ Partial Public Class Form1
                             BmDianYa = New Bitmap(299, 210)
                             BmDianLiu = New Bitmap(299, 210)
                             BmGongLv = New Bitmap(299, 210)
-
                             GDianYa = Graphics.FromImage(BmDianYa)
                             GDianLiu = Graphics.FromImage(BmDianLiu)
                             GGongLv = Graphics.FromImage(BmGongLv)
+
                         End If
 
                         GDianYa.DrawCurve(HuaDianYa, DianYaXianShi, 0)
