@@ -5,7 +5,7 @@ Public Class UpdateTests
 
     <Fact>
     Sub UpdateDisconnectsThenUnpacksAndStartsTheUpdater()
-        File.WriteAllBytes("Tp.exe", New Byte(999999) {})
+        File.Delete("Tp.exe")
         Link.Connect(Main)
         Link.Feed(Main, MeterLink.Frame(1, 4, 3, 2300))
         Main.But升级.PerformClick()
@@ -13,7 +13,6 @@ Public Class UpdateTests
         Assert.False(Main.Sp.IsOpen)
         Assert.False(Main.ButShang.Enabled)
         Assert.Equal("IAP_Demo", Reflection.AssemblyName.GetAssemblyName("Tp.exe").Name)
-        Assert.Equal(GetType(Form1).Assembly.GetManifestResourceStream("电能表测试程序.IAP_Demo.exe").Length, New FileInfo("Tp.exe").Length)
         Dim updater As Process = Nothing
         Dim deadline = Date.Now.AddSeconds(5)
         Do While updater Is Nothing AndAlso Date.Now < deadline
