@@ -24,7 +24,7 @@ Partial Public Class Form1
         Fa(8) = 0
         ' The check byte is (byte 2 + byte 3 + byte 4) Xor &H44. Here 17 + 1 + 18 = 36 (&H24), and
         ' &H24 Xor &H44 = &H60 = 96.
-        Fa(9) = (Fa(2) + Fa(3) + Fa(4)) Xor CInt(&H44)
+        Fa(9) = (Fa(2) + Fa(3) + Fa(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(Fa, 0, 10)
 
@@ -42,7 +42,7 @@ Partial Public Class Form1
         Fa(6) = 0
         Fa(7) = 0
         Fa(8) = 0
-        Fa(9) = (Fa(2) + Fa(3) + Fa(4)) Xor CInt(&H44)
+        Fa(9) = (Fa(2) + Fa(3) + Fa(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(Fa, 0, 10)
 
@@ -214,7 +214,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(控制, 0, 10)
         ' Sleep blocks the UI thread for 500 ms, so a further click cannot send another frame
@@ -240,7 +240,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(控制, 0, 10)
         Sleep(500)
@@ -258,7 +258,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(控制, 0, 10)
         Sleep(500)
@@ -276,7 +276,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(控制, 0, 10)
         Sleep(500)
@@ -294,7 +294,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(控制, 0, 10)
         Sleep(500)
@@ -312,7 +312,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         ' Command 5 clears all totals on the meter, so the local elapsed-time counters are reset
         ' after the frame is sent.
         If Sp.IsOpen = False Then Sp.Open()
@@ -420,7 +420,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
 
-        控制(9) = (控制(2) + 控制(3) + 控制(4) + 控制(8)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4) + 控制(8)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.Write(控制, 0, 10)
         GbBeiGuang.Visible = False
@@ -485,7 +485,7 @@ Partial Public Class Form1
             x = x Mod 256
         End If
 
-        控制(9) = x Xor CInt(&H44)
+        控制(9) = x Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         ' Any unsent bytes and unread replies are dropped, so this frame goes out on its own.
         Sp.DiscardOutBuffer()      ' 清除输出缓冲区
@@ -538,7 +538,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.DiscardOutBuffer()      ' 清除输出缓冲区
         Sp.DiscardInBuffer()       ' 清除输入缓冲区
@@ -559,7 +559,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.DiscardOutBuffer()      ' 清除输出缓冲区
         Sp.DiscardInBuffer()       ' 清除输入缓冲区
@@ -578,7 +578,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.DiscardOutBuffer()      ' 清除输出缓冲区
         Sp.DiscardInBuffer()       ' 清除输入缓冲区
@@ -597,7 +597,7 @@ Partial Public Class Form1
         控制(6) = 0
         控制(7) = 0
         控制(8) = 0
-        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor CInt(&H44)
+        控制(9) = (控制(2) + 控制(3) + 控制(4)) Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         Sp.DiscardOutBuffer()      ' 清除输出缓冲区
         Sp.DiscardInBuffer()       ' 清除输入缓冲区

@@ -49,9 +49,9 @@ Partial Public Class Form1
                 ' The sample arrays grow by one slot per data frame, so index XuHao is valid for
                 ' this frame's values. They are never shrunk, so they grow for as long as frames
                 ' arrive.
-                ReDim Preserve DianYaZhi(CInt(XuHao))
-                ReDim Preserve DianLiuZhi(CInt(XuHao))
-                ReDim Preserve GongLvZhi(CInt(XuHao))
+                ReDim Preserve DianYaZhi(XuHao)
+                ReDim Preserve DianLiuZhi(XuHao)
+                ReDim Preserve GongLvZhi(XuHao)
 
                 Select Case 设备类型
                     Case 1
