@@ -218,8 +218,6 @@ Partial Public Class Form1
         ' Curves are drawn only from the third sample onward. A tension of 0 makes DrawCurve join
         ' the points with straight segments.
         If XuHao > 1 Then
-            BmDianYa = New Bitmap(299, 210)
-            GDianYa = Graphics.FromImage(BmDianYa)
             GDianYa = Graphics.FromImage(BmDianYa)
             GDianYa.DrawCurve(HuaDianYa, DianYaXianShi, 0) '画点
             PicDianYa.Image = BmDianYa

@@ -112,12 +112,9 @@ Partial Public Class Form1
     ''' reached.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim StrMyFilePath As Object
-        Dim bli As Boolean
         ' Application.StartupPath has no trailing backslash, so one is added here.
-        StrMyFilePath = Application.StartupPath + "\Tp.exe"
-        bli = My.Computer.FileSystem.FileExists(StrMyFilePath)
-        If bli = True Then
+        Dim StrMyFilePath As String = Application.StartupPath + "\Tp.exe"
+        If My.Computer.FileSystem.FileExists(StrMyFilePath) Then
             My.Computer.FileSystem.DeleteFile(StrMyFilePath)
         End If
         End
