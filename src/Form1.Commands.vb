@@ -57,15 +57,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ButShuaXin_Click(sender As System.Object, e As System.EventArgs) Handles ButShuaXin.Click
-        Dim aa() As String
+        Dim 串口名() As String
 
-        aa = 获取串口列表()
+        串口名 = 获取串口列表()
 
         CbChuanKou.Items.Clear()
 
         ' If the list has no entries, UBound is -1 and no items are added.
-        For i = 0 To UBound(aa)
-            CbChuanKou.Items.Add(aa(i))
+        For i = 0 To UBound(串口名)
+            CbChuanKou.Items.Add(串口名(i))
         Next i
     End Sub
 
@@ -479,13 +479,13 @@ Partial Public Class Form1
         ' Unlike the other frames, this check also sums the three price bytes, so the total can
         ' exceed 255 and is reduced mod 256 first. For example, device 1 and 12.34 give 17 + 1 +
         ' 34 + 0 + 4 + 210 = 266, then 10, and 10 Xor 68 = 78.
-        Dim x As Integer
-        x = Val(控制(2)) + Val(控制(3)) + Val(控制(4)) + Val(控制(6)) + Val(控制(7)) + Val(控制(8))
-        If x >= 256 Then
-            x = x Mod 256
+        Dim 校验和 As Integer
+        校验和 = Val(控制(2)) + Val(控制(3)) + Val(控制(4)) + Val(控制(6)) + Val(控制(7)) + Val(控制(8))
+        If 校验和 >= 256 Then
+            校验和 = 校验和 Mod 256
         End If
 
-        控制(9) = x Xor &H44
+        控制(9) = 校验和 Xor &H44
         If Sp.IsOpen = False Then Sp.Open()
         ' Any unsent bytes and unread replies are dropped, so this frame goes out on its own.
         Sp.DiscardOutBuffer()      ' 清除输出缓冲区
