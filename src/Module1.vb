@@ -52,7 +52,7 @@ Module Module1
     ''' </summary>
     Public Sub Sleep(ByVal Interval)
         Dim Dt As DateTime = Date.Now
-        Dim T As Long = Interval * 10000
+        Dim T As Long = Interval * TimeSpan.TicksPerMillisecond
         While (Date.Now.Ticks - Dt.Ticks) < T
             Application.DoEvents()
         End While
